@@ -183,7 +183,7 @@ Partial Class BG_BGApplication
 					End If
 
 					If (Not String.IsNullOrEmpty(dt.Rows(0)("BGType").ToString())) Then
-						uxBgType.SelectedItem.Text = dt.Rows(0)("BGType").ToString()
+						uxBgType.SelectedIndex = uxBgType.Items.IndexOf(uxBgType.Items.FindByText(dt.Rows(0)("BGType").ToString()))
 					Else
 						uxBgType.SelectedIndex = 0
 					End If
@@ -225,7 +225,7 @@ Partial Class BG_BGApplication
 					End If
 
 					If (Not String.IsNullOrEmpty(dt.Rows(0)("CurrencyCode").ToString())) Then
-						uxCurrency.SelectedItem.Text = dt.Rows(0)("CurrencyCode").ToString()
+						uxCurrency.SelectedIndex = uxCurrency.Items.IndexOf(uxCurrency.Items.FindByText(dt.Rows(0)("CurrencyCode").ToString()))
 					Else
 						uxCurrency.SelectedIndex = 0
 					End If
@@ -254,7 +254,7 @@ Partial Class BG_BGApplication
 						uxClaimToDate.Text = String.Empty
 					End If
 
-					uxBGApplicationNo.Text = Request("id")
+					uxBGApplicationNo.Text = Request("bgid")
 
 					dt = Nothing
 				End If

@@ -28,6 +28,13 @@ Public Class BGApplicationTests
         Return Find(session, bgNo)(0)
     End Function
 
+    ''' <summary>Saves a new record, then opens it as the grid's select link does, and returns its id.</summary>
+    Private Shared Function SelectSaved(ByVal session As PageSession, ByVal bgNo As String) As String
+        Dim id As String = Save(session, bgNo)
+        session.Open("?openmode=select&bgid=" & id & "&Source=&MenuCaption=")
+        Return id
+    End Function
+
     ''' <summary>Searches and returns the grid row with the BG No, or Nothing, looking through every page.</summary>
     Private Shared Function Find(ByVal session As PageSession, ByVal bgNo As String) As String()
         session.Post("uxSearch")
@@ -134,8 +141,7 @@ Public Class BGApplicationTests
     Public Sub SelectFromTheGridOpensTheRecordForEditing()
         Dim session As New PageSession()
         Dim bgNo As String = NewBGNo()
-        Dim id As String = Save(session, bgNo)
-        session.Open("?openmode=select&bgid=" & id & "&Source=&MenuCaption=")
+        Dim id As String = SelectSaved(session, bgNo)
         Assert.Matches("uxBGApplicationNo""[^>]*>" & id & "</span>", session.Html)
         Assert.Contains("Bank Guarantee Application Number :", session.Html)
         Assert.Equal(bgNo, session.Field("uxBGNo"))
@@ -154,8 +160,7 @@ Public Class BGApplicationTests
     Public Sub UpdateChangesTheRecordAndKeepsTheRest()
         Dim session As New PageSession()
         Dim bgNo As String = NewBGNo()
-        Dim id As String = Save(session, bgNo)
-        session.Open("?openmode=select&bgid=" & id)
+        Dim id As String = SelectSaved(session, bgNo)
         session.Post(New Dictionary(Of String, String) From {{"uxBeneficiaryName", "New Beneficiary"}, {"uxGuranteeAmount", "99.9"}}, "uxUpdate")
         Assert.Equal("Record updated successfully.", session.Alert())
         Assert.Equal("", session.Field("uxBGNo"))
@@ -171,8 +176,7 @@ Public Class BGApplicationTests
     Public Sub DeleteAsksFirstAndRemovesTheRecord()
         Dim session As New PageSession()
         Dim bgNo As String = NewBGNo()
-        Dim id As String = Save(session, bgNo)
-        session.Open("?openmode=select&bgid=" & id)
+        SelectSaved(session, bgNo)
         Assert.Matches("<input [^>]*onclick=""return confirm\(.*id=""ctl00_CPH_HelpDesk_uxDelete""", session.Html)
         session.Post("uxDelete")
         Assert.Equal("Record deleted successfully.", session.Alert())
@@ -182,8 +186,7 @@ Public Class BGApplicationTests
     <Fact>
     Public Sub CancelClearsTheFormBackToNewEntry()
         Dim session As New PageSession()
-        Dim id As String = Save(session, NewBGNo())
-        session.Open("?openmode=select&bgid=" & id)
+        SelectSaved(session, NewBGNo())
         session.Post("uxCancel")
         Assert.Null(session.Alert())
         Assert.Equal("", session.Field("uxBGNo"))

@@ -48,6 +48,7 @@ Partial Class BG_BGApplication
 					If CInt(dr("accountid")) = hostAccountId Then
 						If ds.Tables.Count > 0 Then
 							uxAccountNumber.SelectedItem.Text = dr("AccountNumberWithHead")
+							uxAccountNumber.SelectedItem.Value = dr("accountid")
 						End If
 					End If
 				Next
@@ -70,7 +71,7 @@ Partial Class BG_BGApplication
 			End If
 			client.Close()
 		Catch ex As Exception
-
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
@@ -81,6 +82,7 @@ Partial Class BG_BGApplication
 									uxBGNo.Text, uxBgType.SelectedValue, uxBgType.SelectedIndex, uxGuranteeAmount.Text, uxPurpose.Text, uxBeneficiaryName.Text, uxCurrency.Text, uxCurrency.Text,
 									SessionHelper.User.UserId, 0, SessionHelper.SelectedAccountOrgElementId,
 									uxGuaranteeFromDate.Text, uxGuaranteeToDate.Text, uxClaimFromDate.Text, uxClaimToDate.Text)
+			client.Close()
 			If ID = 0 Then
 				MessageBox.Show("Record saved successfully.")
 			Else
@@ -100,6 +102,7 @@ Partial Class BG_BGApplication
 										  uxBGNo.Text, uxBgType.Text, uxBgType.SelectedIndex, uxGuranteeAmount.Text, uxPurpose.Text, uxBeneficiaryName.Text, uxCurrency.Text, uxCurrency.Text,
 										  SessionHelper.User.UserId, Request.QueryString("bgid"), SessionHelper.SelectedAccountOrgElementId,
 										 uxGuaranteeFromDate.Text, uxGuaranteeToDate.Text, uxClaimFromDate.Text, uxClaimToDate.Text)
+				client.Close()
 				Clear()
 				MessageBox.Show("Record updated successfully.")
 			End If
@@ -118,6 +121,7 @@ Partial Class BG_BGApplication
 		Try
 			Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient
 			ds = client.SearchBGApplication(Session("helpdesk_AccountId"), SessionHelper.SelectedAccountOrgElementId)
+			client.Close()
 			If ds IsNot Nothing Then
 				If ds.Tables(0).Rows.Count > 0 Then
 					uxBGApplicationGrid.DataSource = ds
@@ -140,6 +144,7 @@ Partial Class BG_BGApplication
 			If Request.QueryString("bgid") IsNot Nothing Then
 				Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient
 				ds = client.LoadBGApplication(Request.QueryString("bgid"), SessionHelper.SelectedAccountOrgElementId)
+				client.Close()
 				If ds IsNot Nothing Then
 					Dim dt As DataTable = ds.Tables(0)
 
@@ -271,6 +276,7 @@ Partial Class BG_BGApplication
 			If Request.QueryString("bgid") IsNot Nothing Then
 				Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient
 				client.DeleteBGApplication(Request.QueryString("bgid"), Pelravia.Bank.SessionHelper.SelectedAccountOrgElementId)
+				client.Close()
 				MessageBox.Show("Record deleted successfully.")
 			End If
 			Clear()
@@ -360,6 +366,7 @@ Partial Class BG_BGApplication
 			Dim dataset As New DataSet
 			Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient()
 			dataset = client.BindBgType(SessionHelper.SelectedAccountOrgElementId)
+			client.Close()
 			If dataset.Tables.Count > 0 AndAlso dataset.Tables(0).Rows.Count > 0 Then
 				uxBgType.DataSource = dataset.Tables(0)
 				uxBgType.DataTextField = "Description"

@@ -76,8 +76,13 @@ Public Class BGApplicationTests
         Dim session As New PageSession()
         Dim bgNo As String = NewBGNo()
         session.Open()
+        Dim noCurrency As Dictionary(Of String, String) = Record(NewBGNo())
+        noCurrency("uxCurrency") = "0"
+        session.Post(noCurrency, "uxSave")
+        Assert.Contains("Select currency .", session.Html)
         session.Post(Record(bgNo), "uxSave")
         Assert.Equal("Record saved successfully.", session.Alert())
+        Assert.DoesNotContain("Select currency .", session.Html)
         Assert.Equal("", session.Field("uxApplicantName"))
         Assert.Equal("", session.Field("uxSanctionDate$uxDate"))
         Assert.Equal({"Ann Applicant", "05/03/2026", "04/03/2027", bgNo, "Bid Bond", "Ben Beneficiary", "1234.50"}, Find(session, bgNo).Skip(1).ToArray())

@@ -324,6 +324,7 @@ Namespace ASP
             __ctrl.ID = "uxvCurrency"
             __ctrl.ControlToValidate = "uxCurrency"
             __ctrl.ErrorMessage = "Select currency ."
+            __ctrl.InitialValue = "0"
             Return __ctrl
         End Function
 

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports Microsoft.ApplicationBlocks.Data
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
-Imports MelleLio.Entities.Common
 Imports Pelravia.Bank
 Imports Pelravia.WebLibrary
 Imports Pelravia.UserControls
@@ -116,7 +115,6 @@ Partial Class BG_BGApplication
 		DisableMenuRadio()
 
 		Dim ds As DataSet
-		Dim options As New AdDataAccessOptions
 
 		Try
 			Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient
@@ -139,7 +137,6 @@ Partial Class BG_BGApplication
 
 	Private Sub LoadBGApplicationDetails()
 		Dim ds As DataSet
-		Dim parameter As New Dictionary(Of String, Object)
 		Try
 			If Request.QueryString("bgid") IsNot Nothing Then
 				Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient
@@ -271,7 +268,6 @@ Partial Class BG_BGApplication
 	End Sub
 
 	Protected Sub uxDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxDelete.Click
-		Dim Parameters As New Dictionary(Of String, Object)
 		Try
 			If Request.QueryString("bgid") IsNot Nothing Then
 				Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient

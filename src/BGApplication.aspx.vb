@@ -257,8 +257,6 @@ Partial Class BG_BGApplication
 					End If
 
 					uxBGApplicationNo.Text = Request("bgid")
-
-					dt = Nothing
 				End If
 			End If
 
@@ -359,9 +357,8 @@ Partial Class BG_BGApplication
 
 	Private Sub PopulateBGType()
 		Try
-			Dim dataset As New DataSet
 			Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient()
-			dataset = client.BindBgType(SessionHelper.SelectedAccountOrgElementId)
+			Dim dataset As DataSet = client.BindBgType(SessionHelper.SelectedAccountOrgElementId)
 			client.Close()
 			If dataset.Tables.Count > 0 AndAlso dataset.Tables(0).Rows.Count > 0 Then
 				uxBgType.DataSource = dataset.Tables(0)

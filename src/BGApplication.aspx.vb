@@ -118,7 +118,7 @@ Partial Class BG_BGApplication
 
 		Try
 			Dim client As New MelleLio.WsHelpDesk.Proxy.RequestClient
-			ds = client.SearchBGApplication(Session("helpdesk_AccountId"), SessionHelper.SelectedAccountOrgElementId)
+			ds = client.SearchBGApplication(Session("HelpDesk_AccountId"), SessionHelper.SelectedAccountOrgElementId)
 			client.Close()
 			If ds IsNot Nothing Then
 				If ds.Tables(0).Rows.Count > 0 Then
